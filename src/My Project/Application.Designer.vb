@@ -1,0 +1,19 @@
+Namespace My
+
+    ''' <summary>
+    ''' Starts on Syousai. The program runs on after Syousai closes, since the save and back buttons
+    ''' close it and then show StillCap2.
+    ''' </summary>
+    Partial Friend Class MyApplication
+
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.SyaData.Syousai
+        End Sub
+    End Class
+
+End Namespace
