@@ -37,7 +37,7 @@ Partial Public Class Syousai
     ''' Writes every field to the PersonalData section of SyaData.ini in the startup folder, then
     ''' closes this form and shows StillCap2. Each call opens and writes the file on its own.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim Sysdate As Date
         Dim SysAfter10y As Date
 
@@ -103,8 +103,8 @@ Partial Public Class Syousai
         End If
 
         '名前NULLチェック
-        If TextBox1.Text <> "" Then
-            WritePrivateProfileString("PersonalData", "Name_s", TextBox1.Text, Application.StartupPath & "\" & "SyaData.ini") '名前
+        If TextBox9.Text <> "" Then
+            WritePrivateProfileString("PersonalData", "Name_s", TextBox9.Text, Application.StartupPath & "\" & "SyaData.ini") '名前
         Else
             WritePrivateProfileString("PersonalData", "Name_s", "***", Application.StartupPath & "\" & "SyaData.ini")
         End If
@@ -124,19 +124,19 @@ Partial Public Class Syousai
         End If
 
         '年齢と誕生日
-        If TextBox13.Text <> "***" And TextBox5.Text <> "" Then
+        If TextBox13.Text <> "***" And TextBox15.Text <> "" Then
             ' Both age and birthday are known, so both are written as entered. The date is written
             ' back as text in the current culture's date format.
             WritePrivateProfileString("PersonalData", "Nenrei", TextBox13.Text, Application.StartupPath & "\" & "SyaData.ini")
-            WritePrivateProfileString("PersonalData", "Birthday", CDate(TextBox5.Text), Application.StartupPath & "\" & "SyaData.ini")
-        ElseIf TextBox13.Text <> "***" And TextBox5.Text = "" Then
+            WritePrivateProfileString("PersonalData", "Birthday", CDate(TextBox15.Text), Application.StartupPath & "\" & "SyaData.ini")
+        ElseIf TextBox13.Text <> "***" And TextBox15.Text = "" Then
             ' Age known but no birthday, so the birthday is set to January 1 of the current year
             ' minus the age. For example, age 30 gives January 1 of the year 30 years back. The
             ' age text must be a whole number here.
             WritePrivateProfileString("PersonalData", "Nenrei", TextBox13.Text, Application.StartupPath & "\" & "SyaData.ini")
             SysAfter10y = CDate(CStr(CInt(CStr(Sysdate.Year)) - CInt(TextBox13.Text)) & "/01/01")
             WritePrivateProfileString("PersonalData", "Birthday", SysAfter10y, Application.StartupPath & "\" & "SyaData.ini")
-        ElseIf TextBox13.Text = "***" And TextBox5.Text = "" Then
+        ElseIf TextBox13.Text = "***" And TextBox15.Text = "" Then
             ' Neither is known, so the age is stored as 0 and the birthday as today. When the age
             ' is "***" but a birthday is entered, neither key is written.
             WritePrivateProfileString("PersonalData", "Nenrei", 0, Application.StartupPath & "\" & "SyaData.ini")
@@ -204,14 +204,19 @@ Partial Public Class Syousai
         PictureBox1.Image.Dispose()
         PictureBox1.Image = Nothing
 
-        ' The form is closed before StillCap2 is shown. The rest of this handler still runs after
-        ' Close.
-        Close()
+        ' StillCap2 is shown before the form is closed, so that the program goes on running.
         My.Forms.StillCap2.Show()
+        Close()
 
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' Back to the previous screen; nothing is saved. StillCap2 is shown first, as in the save.
+        My.Forms.StillCap2.Show()
+        Close()
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Any non-empty text is handed to the shell unchanged, and whatever program is registered
         ' for it opens.
         If TextBox18.Text <> "" Then
@@ -221,7 +226,7 @@ Partial Public Class Syousai
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If TextBox19.Text <> "" Then
             ' The mailto: prefix makes the default mail program open a new message addressed to
             ' the field's text.
@@ -235,16 +240,16 @@ Partial Public Class Syousai
     ''' Each MouseMove handler only sets the status-bar hint for the control under the pointer. The
     ''' text stays until another handler replaces it.
     ''' </summary>
-    Private Sub Hensyu_F_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Hensyu_F_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         ToolStripStatusLabel2.Text = "顧客情報を編集/保存する画面です。"
     End Sub
-    Private Sub Button1_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Button1_MouseMove(sender As Object, e As MouseEventArgs) Handles Button1.MouseMove
         ToolStripStatusLabel2.Text = "一つ前の画面へ戻ります。(このボタンで保存はされません)"
     End Sub
-    Private Sub Button2_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Button2_MouseMove(sender As Object, e As MouseEventArgs) Handles Button2.MouseMove
         ToolStripStatusLabel2.Text = "入力内容の登録/更新を行います。"
     End Sub
-    Private Sub PictureBox1_MouseMove(sender As Object, e As EventArgs)
+    Private Sub PictureBox1_MouseMove(sender As Object, e As EventArgs) Handles PictureBox1.MouseMove
         ToolStripStatusLabel2.Text = "顧客のイメージ画像です。(ドラッグ&ドロップ=bmp/jpg/gif/png/tiff)"
     End Sub
     Private Sub GroupBox1_MouseMove(sender As Object, e As MouseEventArgs) Handles GroupBox1.MouseMove

@@ -2,7 +2,7 @@ Namespace My
 
     ''' <summary>
     ''' Starts on Syousai. The program runs on after Syousai closes, since the save and back buttons
-    ''' close it and then show StillCap2.
+    ''' show StillCap2 and then close it.
     ''' </summary>
     Partial Friend Class MyApplication
 
