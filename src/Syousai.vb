@@ -129,14 +129,14 @@ Partial Public Class Syousai
             ' back as text in the current culture's date format.
             WritePrivateProfileString("PersonalData", "Nenrei", TextBox13.Text, Application.StartupPath & "\" & "SyaData.ini")
             WritePrivateProfileString("PersonalData", "Birthday", CDate(TextBox15.Text), Application.StartupPath & "\" & "SyaData.ini")
-        ElseIf TextBox13.Text <> "***" And TextBox15.Text = "" Then
+        ElseIf IsNumeric(TextBox13.Text) And TextBox15.Text = "" Then
             ' Age known but no birthday, so the birthday is set to January 1 of the current year
             ' minus the age. For example, age 30 gives January 1 of the year 30 years back. The
             ' age text must be a whole number here.
             WritePrivateProfileString("PersonalData", "Nenrei", TextBox13.Text, Application.StartupPath & "\" & "SyaData.ini")
             SysAfter10y = CDate(CStr(CInt(CStr(Sysdate.Year)) - CInt(TextBox13.Text)) & "/01/01")
             WritePrivateProfileString("PersonalData", "Birthday", SysAfter10y, Application.StartupPath & "\" & "SyaData.ini")
-        ElseIf TextBox13.Text = "***" And TextBox15.Text = "" Then
+        ElseIf Not IsNumeric(TextBox13.Text) And TextBox15.Text = "" Then
             ' Neither is known, so the age is stored as 0 and the birthday as today. When the age
             ' is "***" but a birthday is entered, neither key is written.
             WritePrivateProfileString("PersonalData", "Nenrei", 0, Application.StartupPath & "\" & "SyaData.ini")
@@ -201,7 +201,7 @@ Partial Public Class Syousai
         End If
 
         '顧客の画像のファイル配置
-        PictureBox1.Image.Dispose()
+        PictureBox1.Image?.Dispose()
         PictureBox1.Image = Nothing
 
         ' StillCap2 is shown before the form is closed, so that the program goes on running.

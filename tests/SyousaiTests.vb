@@ -52,6 +52,7 @@ Public Class SyousaiTests
                            f.TextBox13.Text = "30" : f.TextBox15.Text = "1996/05/03"
                            f.TextBox20.Text = "100-0001" : f.TextBox25.Text = "東京都" : f.TextBox21.Text = "1-2"
                            f.TextBox18.Text = "https://example.com/" : f.TextBox19.Text = "taro@example.com"
+                           f.PictureBox1.Image = Nothing
                        End Sub)
         Assert.Equal("2", ini("G_Gotocode"))
         Assert.Equal({"2", "3", "7"}, {ini("Sex"), ini("Taikei"), ini("Shincyou")})
@@ -68,6 +69,9 @@ Public Class SyousaiTests
         Assert.Equal({"30", CStr(New Date(Today.Year - 30, 1, 1))}, {ageOnly("Nenrei"), ageOnly("Birthday")})
         Dim neither = Save(Sub(f) f.TextBox13.Text = "***")
         Assert.Equal({"0", CStr(Today)}, {neither("Nenrei"), neither("Birthday")})
+        File.Delete(IniPath)
+        Dim emptyAge = Save(Sub(f) f.TextBox13.Text = "")
+        Assert.Equal({"0", CStr(Today)}, {emptyAge("Nenrei"), emptyAge("Birthday")})
         File.Delete(IniPath)
         Dim birthdayOnly = Save(Sub(f) f.TextBox15.Text = "1996/05/03")
         Assert.False(birthdayOnly.ContainsKey("Nenrei") OrElse birthdayOnly.ContainsKey("Birthday"))
