@@ -37,7 +37,7 @@ Partial Public Class Syousai
     ''' Writes every field to the PersonalData section of SyaData.ini in the startup folder, then
     ''' closes this form and shows StillCap2. Each call opens and writes the file on its own.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim Sysdate As Date
         Dim SysAfter10y As Date
 
