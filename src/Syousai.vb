@@ -39,7 +39,6 @@ Partial Public Class Syousai
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim Sysdate As Date
-        Dim SysAfter10y As Date
 
         ' Converting through the short date string drops the time part, so Sysdate is today at
         ' midnight and a stored date carries no time.
@@ -134,8 +133,7 @@ Partial Public Class Syousai
             ' minus the age. For example, age 30 gives January 1 of the year 30 years back. The
             ' age text must be a whole number here.
             WritePrivateProfileString("PersonalData", "Nenrei", TextBox13.Text, Application.StartupPath & "\" & "SyaData.ini")
-            SysAfter10y = CDate(CStr(CInt(CStr(Sysdate.Year)) - CInt(TextBox13.Text)) & "/01/01")
-            WritePrivateProfileString("PersonalData", "Birthday", SysAfter10y, Application.StartupPath & "\" & "SyaData.ini")
+            WritePrivateProfileString("PersonalData", "Birthday", CDate(CStr(Sysdate.Year - CInt(TextBox13.Text)) & "/01/01"), Application.StartupPath & "\" & "SyaData.ini")
         ElseIf Not IsNumeric(TextBox13.Text) And TextBox15.Text = "" Then
             ' Neither is known, so the age is stored as 0 and the birthday as today. When the age
             ' is "***" but a birthday is entered, neither key is written.
